@@ -88,7 +88,6 @@ Public Class DlgPWLine
 
         Private selectionStart As Integer
         Private selectionLength As Integer
-        Private selectionColor As Drawing.Color
 
         Public Property KeywordColor() As Drawing.Color
             Get
@@ -169,7 +168,6 @@ Public Class DlgPWLine
             ' save current settings
             selectionStart = RichTextBoxHL.SelectionStart
             selectionLength = RichTextBoxHL.SelectionLength
-            selectionColor = RichTextBoxHL.SelectionColor
             updater.BeginUpdate(RichTextBoxHL)
         End Sub
 
@@ -181,7 +179,6 @@ Public Class DlgPWLine
             ' Restoring the saved selection keeps the caret where the user was typing.
             RichTextBoxHL.SelectionLength = selectionLength
             RichTextBoxHL.SelectionStart = selectionStart
-            RichTextBoxHL.SelectionColor = selectionColor
             updater.EndUpdate(RichTextBoxHL)
             ' Re-enabling WM_SETREDRAW does not repaint by itself, so the control is invalidated.
             RichTextBoxHL.Invalidate()
