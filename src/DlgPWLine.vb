@@ -186,7 +186,7 @@ Public Class DlgPWLine
     End Class
 
     Private Class RichTextBoxUpdater
-        Private Const EM_SETEVENTMASK As Integer = 1073
+        Private Const EM_SETEVENTMASK As Integer = 1093
         Private Const WM_SETREDRAW As Integer = &HB
         Private updating As Integer
         Private oldEventMask As IntPtr
