@@ -8,7 +8,7 @@ Public Class DlgPWLine
     ''' Matches the first word character after each word boundary, so "Musik wird störend oft
     ''' empfunden" yields "Mwsoe"; digits and underscores count as word characters.
     ''' </summary>
-    Private ReadOnly PWRegex As New Regex("\b" & "\w", RegexOptions.Compiled)
+    Private ReadOnly PWRegex As New Regex("\b\w", RegexOptions.Compiled)
 
     Public Sub New()
 
@@ -78,8 +78,8 @@ Public Class DlgPWLine
 
     Public Class RichTextBoxKeywordHilighter
         ' Finds start of word containing the keyword
-        Private ReadOnly wordStartRegex As New Regex("\b" & "\w", RegexOptions.Compiled Or RegexOptions.RightToLeft)
-        Private ReadOnly wordEndRegex As New Regex("\w" & "\b", RegexOptions.Compiled)
+        Private ReadOnly wordStartRegex As New Regex("\b\w", RegexOptions.Compiled Or RegexOptions.RightToLeft)
+        Private ReadOnly wordEndRegex As New Regex("\w\b", RegexOptions.Compiled)
 
         Private _keywordColor As Drawing.Color = Drawing.Color.Yellow
         Private _richTextBox As RichTextBox
