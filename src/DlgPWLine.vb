@@ -136,7 +136,6 @@ Public Class DlgPWLine
                 Return
             End If
 
-            Dim keyword As String = text.Substring(startIndex, length)
             ' do hilight
             BeginUpdate()
 
